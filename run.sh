@@ -22,6 +22,7 @@ if ! pgrep -x fbguard >/dev/null; then
   for i in $(seq 30); do (echo > /dev/tcp/localhost/3050) 2>/dev/null && break; sleep 1; done
 fi
 [ -f $data/PROBA.fdb ] || isql-fb -q -i "$top/002_proba/src/PROBA.sql"
+[ -f $data/KUP.fdb ] || isql-fb -q -i "$top/001_KASAUZAJAMNEPOMOCI/src/KUP.sql"
 
 # The display the windows open on.
 if [ -z "$DISPLAY" ]; then
@@ -35,6 +36,9 @@ case "$1" in
     dotnet build "$top/tests/Tests.vbproj"
     cd "$top/tests/bin/Debug/net48"
     mono ~/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe Tests.dll --noresult ;;
+  001)
+    dotnet build "$top/001_KASAUZAJAMNEPOMOCI/src/KASAUZAJAMNEPOMOCI.vbproj"
+    mono "$top/001_KASAUZAJAMNEPOMOCI/src/bin/Debug/net48/KASAUZAJAMNEPOMOCI.exe" ;;
   002)
     dotnet build "$top/002_proba/src/proba.vbproj"
     mono "$top/002_proba/src/bin/Debug/net48/proba.exe" ;;
@@ -42,5 +46,5 @@ case "$1" in
     dotnet build "$top/003_HighlightingRowInDataGrid/src/HighlightingRowInDataGrid.vbproj"
     cd "$top/003_HighlightingRowInDataGrid/src"
     mono bin/Debug/net48/HighlightingRowInDataGrid.exe ;;
-  *) echo "use: $0 test|002|003"; exit 2 ;;
+  *) echo "use: $0 test|001|002|003"; exit 2 ;;
 esac

@@ -68,6 +68,7 @@ Module KONEKCIJA
         Catch
 
             MsgBox("greska pri spajanju sa bazom", MsgBoxStyle.Critical)
+            status = False
 
         End Try
 
@@ -177,10 +178,10 @@ Module KONEKCIJA
         Dim NDX As String = "INSERT INTO IZNOSI(IZNOS_RATE,SUMA_KREDITA,IZNOS_UPLATE,SUMA_UPLATE) VALUES(" & _
                             "@IZNOS_RATE,@SUMA_KREDITA,@IZNOS_UPLATE,@SUMA_UPLATE)"
         Dim podatakx As New FbCommand(NDX, CONNEC)
-        podatakx.Parameters.AddWithValue("@IZNOS_RATE", If(izn_up, ""))
-        podatakx.Parameters.AddWithValue("@SUMA_KREDITA", If(sum_up, ""))
-        podatakx.Parameters.AddWithValue("@IZNOS_UPLATE", If(izn_kr, ""))
-        podatakx.Parameters.AddWithValue("@SUMA_UPLATE", If(sum_kr, ""))
+        podatakx.Parameters.AddWithValue("@IZNOS_RATE", If(izn_kr, ""))
+        podatakx.Parameters.AddWithValue("@SUMA_KREDITA", If(sum_kr, ""))
+        podatakx.Parameters.AddWithValue("@IZNOS_UPLATE", If(izn_up, ""))
+        podatakx.Parameters.AddWithValue("@SUMA_UPLATE", If(sum_up, ""))
         podatakx.ExecuteNonQuery()
 
     End Sub
@@ -323,6 +324,7 @@ Module KONEKCIJA
             ' Column 5 is the remaining balance and column 2 the regular instalment.
             iNAP_ZAD = CInt(CStr(drv.Item(5)))
             iIZNOS = CInt(CStr(drv.Item(2)))
+            Dim sID As String = CStr(drv.Item(1))
 
             MsgBox("1")
             ' Loans already marked ZATVOREN are skipped.
@@ -358,8 +360,8 @@ Module KONEKCIJA
 
             status_B = dBR
 
-            ' The charged instalment and the new balance are stored in KREDITI.
-            ND = "INSERT INTO KREDITI (ID,IZNOS_RATE,SUMA_KREDITA) VALUES('" & dBR & "','" & _
+            ' The charged instalment and the new balance are stored in KREDITI under the member's ID.
+            ND = "INSERT INTO KREDITI (ID,IZNOS_RATE,SUMA_KREDITA) VALUES('" & sID & "','" & _
                     iIZNOS & "','" & iNOVI_IZNOS & "')"
             podatak = New FbCommand(ND, CONNEC)
             podatak.ExecuteNonQuery()
