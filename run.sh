@@ -24,6 +24,10 @@ fi
 [ -f $data/PROBA.fdb ] || isql-fb -q -i "$top/002_proba/src/PROBA.sql"
 [ -f $data/KUP.fdb ] || isql-fb -q -i "$top/001_KASAUZAJAMNEPOMOCI/src/KUP.sql"
 
+# CUPS with cups-pdf as the default printer: a print lands as a PDF in ~/PDF.
+pgrep -x cupsd >/dev/null || { cupsd; sleep 2; }
+lpstat -d 2>/dev/null | grep -q PDF || { lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E; lpadmin -d PDF; }
+
 # The display the windows open on.
 if [ -z "$DISPLAY" ]; then
   export DISPLAY=:99

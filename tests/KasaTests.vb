@@ -176,4 +176,27 @@ Public Class KasaTests
         Assert.That(Rows("SELECT * FROM KREDITI ORDER BY ID"), [Is].EqualTo({New Object() {1, 40, 0}, New Object() {2, 333, 334}}))
     End Sub
 
+    <Test>
+    Public Sub PrintPutsTheWindowsDataOnPaper()
+        Sql("INSERT INTO UPLATA VALUES (1, '1.12.2026', 20)", "INSERT INTO KREDITI VALUES (1, 50, 450)")
+        Search("Ivan")
+        form.Button1.PerformClick()
+        Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim start As Date = Date.Now.AddSeconds(-1)
+        Menu("ispisToolStripMenuItem")
+
+        ' cups-pdf writes the page into ~/PDF a little later.
+        Dim pdf As String = Nothing
+        For i As Integer = 1 To 60
+            Threading.Thread.Sleep(500)
+            If Directory.Exists(folder) Then pdf = Directory.GetFiles(folder, "*.pdf").FirstOrDefault(Function(f) File.GetLastWriteTime(f) > start)
+            If pdf IsNot Nothing Then Exit For
+        Next
+        Threading.Thread.Sleep(1000)
+        Dim pdftotext As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text As String = pdftotext.StandardOutput.ReadToEnd()
+        Assert.That(text, Does.Contain("Horvat").And.Contain("Kovačić").And.Contain("ULOG: 100"))
+        Assert.That(text, Does.Contain("20").And.Contain("450"))
+    End Sub
+
 End Class

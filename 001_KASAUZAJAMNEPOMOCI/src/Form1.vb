@@ -118,7 +118,24 @@ Public Class Form1
 	End Sub
 
 	Sub IspisToolStripMenuItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+		Dim ispis As New System.Drawing.Printing.PrintDocument
+		AddHandler ispis.PrintPage, AddressOf IspisPrintPage
+		ispis.Print()
+	End Sub
 
+	Sub IspisPrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+		' One line a row: the members, then the ULOG sum and the rows that PRIKAŽI PODATKE showed.
+		Dim tekst As String = ""
+		For Each DR As DataRow In KONEKCIJA.data.Rows
+			tekst &= String.Join("  ", DR.ItemArray) & vbCrLf
+		Next
+		tekst &= label5.Text & " " & label6.Text & vbCrLf
+		For Each tablica As DataTable In New DataTable() {KONEKCIJA.DATA_ULOG, KONEKCIJA.DATA_KRED}
+			For Each DR As DataRow In tablica.Rows
+				tekst &= String.Join("  ", DR.ItemArray) & vbCrLf
+			Next
+		Next
+		e.Graphics.DrawString(tekst, dataGrid.Font, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top)
 	End Sub
 
 	Sub BrisanjeČlanaToolStripMenuItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
