@@ -18,20 +18,20 @@ grep -qF 'PROBA.gdb' $conf || echo "D:\\gardalix\\baze\\PROBA.gdb = $data/PROBA.
 if ! pgrep -x fbguard >/dev/null; then
   mkdir -p /run/firebird3.0 && chown firebird:firebird /run/firebird3.0
   echo "alter user SYSDBA password 'masterkey'; exit;" | runuser -u firebird -- isql-fb -q -user SYSDBA security.db
-  runuser -u firebird -- /usr/sbin/fbguard -daemon -forever
+  runuser -u firebird -- /usr/sbin/fbguard -daemon -forever  >/dev/null 2>&1
   for i in $(seq 30); do (echo > /dev/tcp/localhost/3050) 2>/dev/null && break; sleep 1; done
 fi
 [ -f $data/PROBA.fdb ] || isql-fb -q -i "$top/002_proba/src/PROBA.sql"
 [ -f $data/KUP.fdb ] || isql-fb -q -i "$top/001_KASAUZAJAMNEPOMOCI/src/KUP.sql"
 
 # CUPS with cups-pdf as the default printer: a print lands as a PDF in ~/PDF.
-pgrep -x cupsd >/dev/null || { cupsd; sleep 2; }
+pgrep -x cupsd >/dev/null || { cupsd >/dev/null 2>&1; sleep 2; }
 lpstat -d 2>/dev/null | grep -q PDF || { lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E; lpadmin -d PDF; }
 
 # The display the windows open on.
 if [ -z "$DISPLAY" ]; then
   export DISPLAY=:99
-  pgrep -x Xvfb >/dev/null || { Xvfb :99 -screen 0 1280x1024x24 & sleep 2; }
+  pgrep -x Xvfb >/dev/null || { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 2; }
 fi
 export MONO_IOMAP=all
 

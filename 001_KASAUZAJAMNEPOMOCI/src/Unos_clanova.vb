@@ -8,7 +8,7 @@ Public Class Unos_clanova
 
 	End Sub
 
-	Sub Button1Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Overridable Sub Button1Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		KONEKCIJA.IME = txtIme.Text
 		KONEKCIJA.PREZIME = txtPrezime.Text
 		KONEKCIJA.ADRESA = txtAdresa.Text

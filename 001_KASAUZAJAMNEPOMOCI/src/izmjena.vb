@@ -24,7 +24,7 @@ Public Class izmjena
 		txtSumKr.Text = DR("SUMA_KREDITA").ToString()
 	End Sub
 
-	Sub Button1Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Overrides Sub Button1Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		Dim SQLup As String = "UPDATE OSNOVNI SET IME=@IME,PREZIME=@PREZIME,ADRESA=@ADRESA,TELEFON=@TELEFON," & _
 		                      "OBRACUNSKA=@OBRACUNSKA WHERE ID=@ID"
 		Dim fbcup As New FirebirdSql.Data.FirebirdClient.FbCommand(SQLup, KONEKCIJA.CONNEC)
