@@ -18,7 +18,7 @@ grep -qF 'PROBA.gdb' $conf || echo "D:\\gardalix\\baze\\PROBA.gdb = $data/PROBA.
 if ! pgrep -x fbguard >/dev/null; then
   mkdir -p /run/firebird3.0 && chown firebird:firebird /run/firebird3.0
   echo "alter user SYSDBA password 'masterkey'; exit;" | runuser -u firebird -- isql-fb -q -user SYSDBA security.db
-  runuser -u firebird -- /usr/sbin/fbguard -daemon -forever  >/dev/null 2>&1
+  runuser -u firebird -- /usr/sbin/fbguard -daemon -forever >/dev/null 2>&1
   for i in $(seq 30); do (echo > /dev/tcp/localhost/3050) 2>/dev/null && break; sleep 1; done
 fi
 [ -f $data/PROBA.fdb ] || isql-fb -q -i "$top/002_proba/src/PROBA.sql"

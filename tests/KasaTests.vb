@@ -25,8 +25,17 @@ Public Class KasaTests
     End Function
 
     Private Shared Sub Clan(ime As String, prezime As String, iznos As Integer, suma As Integer)
-        Sql("INSERT INTO OSNOVNI (IME,PREZIME,ADRESA,TELEFON,OBRACUNSKA) VALUES ('" & ime & "','" & prezime & "','Ilica 1','01','A')",
-            "INSERT INTO IZNOSI (IZNOS_UPLATE,SUMA_UPLATE,IZNOS_RATE,SUMA_KREDITA) VALUES (" & iznos & "," & suma & ",0,0)")
+        Using conn As New FbConnection(Baza)
+            conn.Open()
+            Dim osnovni As New FbCommand("INSERT INTO OSNOVNI (IME,PREZIME,ADRESA,TELEFON,OBRACUNSKA) VALUES (@IME,@PREZIME,'Ilica 1','01','A')", conn)
+            osnovni.Parameters.AddWithValue("@IME", ime)
+            osnovni.Parameters.AddWithValue("@PREZIME", prezime)
+            osnovni.ExecuteNonQuery()
+            Dim iznosi As New FbCommand("INSERT INTO IZNOSI (IZNOS_UPLATE,SUMA_UPLATE,IZNOS_RATE,SUMA_KREDITA) VALUES (@IZNOS,@SUMA,0,0)", conn)
+            iznosi.Parameters.AddWithValue("@IZNOS", iznos)
+            iznosi.Parameters.AddWithValue("@SUMA", suma)
+            iznosi.ExecuteNonQuery()
+        End Using
     End Sub
 
     ''' <summary>Empty tables, IDs from 1 again, and the module as a new start leaves it.</summary>
