@@ -31,7 +31,8 @@ lpstat -d 2>/dev/null | grep -q PDF || { lpadmin -p PDF -v cups-pdf:/ -m lsb/usr
 # The display the windows open on.
 if [ -z "$DISPLAY" ]; then
   export DISPLAY=:99
-  pgrep -x Xvfb >/dev/null || { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 2; }
+  pgrep -x Xvfb >/dev/null || { Xvfb :99 -screen 0 1280x1024x24 -noreset >/dev/null 2>&1 & }
+  for i in $(seq 30); do [ -S /tmp/.X11-unix/X99 ] && break; sleep 1; done
 fi
 export MONO_IOMAP=all
 
@@ -39,7 +40,8 @@ case "$1" in
   test)
     dotnet build "$top/tests/Tests.vbproj"
     cd "$top/tests/bin/Debug/net48"
-    mono ~/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe Tests.dll --noresult ;;
+    # In the runner's own process: under Mono its separate agent sometimes dies as it is stopped.
+    mono ~/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe Tests.dll --noresult --inprocess ;;
   001)
     dotnet build "$top/001_KASAUZAJAMNEPOMOCI/src/KASAUZAJAMNEPOMOCI.vbproj"
     mono "$top/001_KASAUZAJAMNEPOMOCI/src/bin/Debug/net48/KASAUZAJAMNEPOMOCI.exe" ;;
