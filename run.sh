@@ -25,7 +25,12 @@ fi
 [ -f $data/KUP.fdb ] || isql-fb -q -i "$top/001_KASAUZAJAMNEPOMOCI/src/KUP.sql"
 
 # CUPS with cups-pdf as the default printer: a print lands as a PDF in ~/PDF.
-pgrep -x cupsd >/dev/null || { cupsd >/dev/null 2>&1; sleep 2; }
+# Waits for the scheduler, and starts it again should it have stopped before it was ready.
+for i in $(seq 30); do
+  lpstat -r 2>/dev/null | grep -q 'is running' && break
+  pgrep -x cupsd >/dev/null || cupsd >/dev/null 2>&1 || true
+  sleep 1
+done
 lpstat -d 2>/dev/null | grep -q PDF || { lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E; lpadmin -d PDF; }
 
 # The display the windows open on.
