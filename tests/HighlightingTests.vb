@@ -77,12 +77,19 @@ Public Class HighlightingTests
         Assert.That(CType(Grid.DataSource, DataTable).Rows.Count, [Is].EqualTo(4))
         Assert.That({form.btnCheck.Enabled, form.btnUnHighlightRow.Enabled, form.btnClear.Enabled, form.btnLoadGrid.Enabled}, [Is].EqualTo({True, True, True, False}))
         Assert.That(Grid.IsSelected(Grid.CurrentRowIndex), [Is].True)
+
+        ' A load that fails leaves the grid unbound, and the buttons as Clear left them.
+        form.btnClear.PerformClick()
+        File.Delete(dataFile)
+        Assert.That(Answer(Sub() form.btnLoadGrid.PerformClick()).Single(), Does.Contain("CustomerData.txt"))
+        Assert.That({form.btnCheck.Enabled, form.btnUnHighlightRow.Enabled, form.btnClear.Enabled, form.btnLoadGrid.Enabled}, [Is].EqualTo({False, False, False, True}))
     End Sub
 
     <Test>
     Public Sub BadOrMissingFileIsReported()
         File.Delete(dataFile)
         Assert.That(Answer(Sub() form.Show()).Single(), Does.Contain("CustomerData.txt"))
+        Assert.That({form.btnCheck.Enabled, form.btnUnHighlightRow.Enabled, form.btnLoadGrid.Enabled}, [Is].EqualTo({False, False, True}))
 
         File.WriteAllText(dataFile, "A,B,C" & vbLf & "1,2" & vbLf)
         Using other As New Form1

@@ -160,6 +160,17 @@ Public Class KasaTests
         Assert.That(Rows("SELECT SUMA_UPLATE FROM IZNOSI ORDER BY ID"), [Is].EqualTo({New Object() {120}, New Object() {230}}))
         Assert.That(Rows("SELECT ID, DATUM, IZNOS FROM UPLATA ORDER BY ID"),
                     [Is].EqualTo({New Object() {1, Today, 20}, New Object() {2, Today, 30}}))
+
+        ' After a member is deleted, the members above the gap are still charged.
+        Clan("Marko", "Babić", 10, 0)
+        Sql("DELETE FROM OSNOVNI WHERE ID = 1", "DELETE FROM IZNOSI WHERE ID = 1")
+        Part(Of ToolStripButton)(form, "toolStripButton1").PerformClick()
+        Menu("automatskaNaplataToolStripMenuItem")
+        Assert.That(Rows("SELECT SUMA_UPLATE FROM IZNOSI ORDER BY ID"), [Is].EqualTo({New Object() {260}, New Object() {10}}))
+
+        ' The run ends when the last member has no IZNOSI row.
+        Sql("DELETE FROM IZNOSI WHERE ID = 3")
+        Assert.That(Answer(Sub() Menu("automatskaNaplataToolStripMenuItem")), [Is].Empty)
     End Sub
 
     <Test>

@@ -19,6 +19,7 @@ Public Class Form1
 			toolStripStatusLabel1.Text = "Status:Spojen na bazu!"
 		Else
 			toolStripStatusLabel1.Text = "Status:Greska pri spajanju na bazu"
+			Exit Sub
 		End If
 
 		KONEKCIJA.uzmi_podatke()

@@ -83,7 +83,7 @@ Module KONEKCIJA
         data.Clear()
         DB.Fill(data)
 
-        BR_RED = data.Rows.Count
+        BR_RED = If(data.Rows.Count = 0, 0, data.Compute("MAX(ID)", ""))
     End Sub
 
     ''' <summary>
@@ -202,9 +202,10 @@ Module KONEKCIJA
 
 
             ' Member IDs 1 to BR_RED are visited, so uzmi_podatke must run first to set BR_RED
-            ' from the OSNOVNI row count.
+            ' to the highest OSNOVNI ID.
             For i As Integer = 1 To BR_RED
 1:
+                If i > BR_RED Then Exit For
                 Dim GET_DATA As String = "SELECT * FROM IZNOSI WHERE ID ='" & i & "'"
                 Dim POD1 As New FbCommand(GET_DATA, CONNEC)
                 Dim DB1 As New FbDataAdapter(POD1)

@@ -32,6 +32,7 @@ Public Class MainForm
 			' The bare Catch takes any exception, so every connection failure shows this one
 			' message.
 			MsgBox("greska pri spajanju sa bazom", MsgBoxStyle.Critical)
+			Exit Sub
 		End Try        
 		
 		' Dohvacanje podataka
@@ -48,6 +49,7 @@ Public Class MainForm
         ds = New DataSet
 
         da.Fill(ds, "popis")
+        conn.Close()
         ' Fill adds only the "popis" table to this new DataSet, so Tables(0) is that table.
         dataGrid1.DataSource = ds.Tables(0)
     End Sub

@@ -168,8 +168,10 @@ Public Class Form1
         Dim datagridtablestyle As New DataGridTableStyle()
 
         ReadTextData()
-        ' The grid is already filled, so Load stays off until Clear is clicked.
+        ' When the grid is filled, Load stays off until Clear is clicked.
         btnLoadGrid.Enabled = False
+        ' A failed read leaves the grid unbound, and the buttons as Clear leaves them.
+        If DataGrid.DataSource Is Nothing Then onClearClick(sender, e)
 
     End Sub 'onFormLoad
 
@@ -208,6 +210,8 @@ Public Class Form1
 
     Private Sub onLoadGridClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnLoadGrid.Click
         ReadTextData()
+        ' A failed read leaves the grid unbound, and the buttons as Clear left them.
+        If DataGrid.DataSource Is Nothing Then Exit Sub
         btnCheck.Enabled = True
         btnUnHighlightRow.Enabled = True
         btnClear.Enabled = True
