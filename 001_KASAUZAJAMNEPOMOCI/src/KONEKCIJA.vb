@@ -254,21 +254,21 @@ Module KONEKCIJA
         End Try
     End Sub
 
-    Public Sub kreda()
+    Public Sub upisi_kredit()
 
 
 
         ' Every new loan starts at instalment index 1 with status OTVOREN. izn_rata and zad_rata
         ' are Integers, so their text holds only digits.
-        Dim masa_dolaza As String = "INSERT INTO NAP_KRED (ID,IZNOS_RATE,IZNOS_ZADNJE,INDEX_RATE,BR_RATE,STATUS,IZNOS ) VALUES(" & _
+        Dim novi_kredit As String = "INSERT INTO NAP_KRED (ID,IZNOS_RATE,IZNOS_ZADNJE,INDEX_RATE,BR_RATE,STATUS,IZNOS ) VALUES(" & _
                                     "@ID,'" & izn_rata & "','" & zad_rata & "','1'," & _
                                     "@BR_RATE,'OTVOREN',@IZNOS)"
 
-        Dim upis_ula As New FbCommand(masa_dolaza, CONNEC)
-        upis_ula.Parameters.AddWithValue("@ID", If(izm_id, ""))
-        upis_ula.Parameters.AddWithValue("@BR_RATE", If(br_rata, ""))
-        upis_ula.Parameters.AddWithValue("@IZNOS", If(iznos_kr, ""))
-        upis_ula.ExecuteNonQuery()
+        Dim upis_kredita As New FbCommand(novi_kredit, CONNEC)
+        upis_kredita.Parameters.AddWithValue("@ID", If(izm_id, ""))
+        upis_kredita.Parameters.AddWithValue("@BR_RATE", If(br_rata, ""))
+        upis_kredita.Parameters.AddWithValue("@IZNOS", If(iznos_kr, ""))
+        upis_kredita.ExecuteNonQuery()
 
     End Sub
 

@@ -20,7 +20,7 @@ Public Class kredit
 		KONEKCIJA.br_rata = txtBrRata.Text
 		KONEKCIJA.izn_rata = iznos \ rate
 		KONEKCIJA.zad_rata = iznos - KONEKCIJA.izn_rata * (rate - 1)
-		KONEKCIJA.kreda()
+		KONEKCIJA.upisi_kredit()
 		Me.Close()
 	End Sub
 
