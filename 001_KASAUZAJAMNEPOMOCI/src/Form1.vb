@@ -145,24 +145,22 @@ Public Class Form1
 		Dim fbcbis2 As FirebirdSql.Data.FirebirdClient.FbCommand
 		Dim fbcbis3 As FirebirdSql.Data.FirebirdClient.FbCommand
 
-		Dim rb As Integer
-
 		' izm_id was last set by the search, the show-data button or the new-loan menu, not read
 		' from txtID here.
 		SQLin = "DELETE FROM OSNOVNI WHERE ID=@ID"
 		fbcbis = New FirebirdSql.Data.FirebirdClient.FbCommand(SQLin, KONEKCIJA.CONNEC)
 		fbcbis.Parameters.AddWithValue("@ID", KONEKCIJA.izm_id)
-		rb = fbcbis.ExecuteNonQuery()
+		fbcbis.ExecuteNonQuery()
 
 		SQLin2 = "DELETE FROM IZNOSI WHERE ID=@ID"
 		fbcbis2 = New FirebirdSql.Data.FirebirdClient.FbCommand(SQLin2, KONEKCIJA.CONNEC)
 		fbcbis2.Parameters.AddWithValue("@ID", KONEKCIJA.izm_id)
-		rb = fbcbis2.ExecuteNonQuery()
+		fbcbis2.ExecuteNonQuery()
 
 		SQLin3 = "DELETE FROM UPLATA WHERE ID=@ID"
 		fbcbis3 = New FirebirdSql.Data.FirebirdClient.FbCommand(SQLin3, KONEKCIJA.CONNEC)
 		fbcbis3.Parameters.AddWithValue("@ID", KONEKCIJA.izm_id)
-		rb = fbcbis3.ExecuteNonQuery()
+		fbcbis3.ExecuteNonQuery()
 	End Sub
 
 	Sub IzmjenaPodatakaToolStripMenuItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -190,7 +188,7 @@ Public Class Form1
 		Dim cmdUp_Kred As New FirebirdSql.Data.FirebirdClient.FbCommand(SQLkred1, KONEKCIJA.CONNEC)
 		Dim da_Kred As New FirebirdSql.Data.FirebirdClient.FbDataAdapter(cmdUp_Kred)
 
-		Dim KRED_NA As Integer = cmdUp_Kred.ExecuteNonQuery
+		cmdUp_Kred.ExecuteNonQuery()
 
 		Dim dtKred As New DataTable
 		da_Kred.Fill(dtKred)

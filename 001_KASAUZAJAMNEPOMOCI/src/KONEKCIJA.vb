@@ -232,7 +232,6 @@ Module KONEKCIJA
                 ' the total raised with no matching contribution row.
                 Dim ND As String = "UPDATE IZNOSI SET SUMA_UPLATE='" & nova_suma & "' WHERE ID='" & i & "'"
                 Dim podatak As New FbCommand(ND, CONNEC)
-                Dim podatak_ulog As New FbDataAdapter(podatak)
 
                 podatak.ExecuteNonQuery()
 
@@ -351,11 +350,9 @@ Module KONEKCIJA
             Dim ND_2 As String = "UPDATE NAP_KRED SET STATUS='" & sSTATUS & _
                                "' WHERE RB='" & dBR & "'"
             Dim podatak As New FbCommand(ND, CONNEC)
-            Dim podatak_1 As New FbDataAdapter(podatak)
-            Dim podatak2_3 As New FbCommand(ND_2, CONNEC)
-            Dim podatak2 As New FbDataAdapter(podatak2_3)
+            Dim podatak2 As New FbCommand(ND_2, CONNEC)
             podatak.ExecuteNonQuery()
-            podatak2_3.ExecuteNonQuery()
+            podatak2.ExecuteNonQuery()
 
             Dim DATUM As String = Day(Today) & "." & Today.Month & "." & Today.Year
 

@@ -30,7 +30,6 @@ Public Class Form1
         Dim arrColumnHeader() As String
 
         Dim nCountcolumns As Integer
-        Dim j As Integer
         Dim row As Integer
         Dim rows As Long
         Dim workColumn As DataColumn
@@ -165,8 +164,6 @@ Public Class Form1
     End Sub
 
     Private Sub onFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Dim datagridtablestyle As New DataGridTableStyle()
-
         ReadTextData()
         ' When the grid is filled, Load stays off until Clear is clicked.
         btnLoadGrid.Enabled = False
